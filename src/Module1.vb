@@ -1,0 +1,29 @@
+Option Strict Off
+Option Explicit On
+Imports System
+Imports System.Reflection
+Imports System.IO
+Imports System.Security.Cryptography
+Imports Microsoft.Win32
+
+Module Module1
+    Public regDemo As Boolean = True
+    Public ItemListToChange As ArrayList
+    Public gConfig As Settings
+    Public gGenSettings As GeneralSettings
+    Public configPath As String = AddBackSlash(jAppPath) & "FileBuilder.config"
+    Public ModPath As String
+    Public Const cD As String = "`"
+    Public Function FileBuilSettings() As Settings
+        Dim fs As Stream
+        Dim deserialize As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Try
+            fs = File.OpenRead(configPath)
+            FileBuilSettings = CType(deserialize.Deserialize(fs), Settings)
+            fs.Close()
+        Catch
+            FileBuilSettings = New Settings
+        End Try
+    End Function
+
+End Module
