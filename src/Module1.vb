@@ -26,4 +26,15 @@ Module Module1
         End Try
     End Function
 
+    Public Sub SaveFileBuilSettings()
+        Dim serialize As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Try
+            Using fs As Stream = File.Create(configPath)
+                serialize.Serialize(fs, gConfig)
+            End Using
+        Catch ex As Exception
+            ErrorHandle("Cannot save the settings.", ex.Message, ex.StackTrace)
+        End Try
+    End Sub
+
 End Module

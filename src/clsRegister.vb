@@ -211,6 +211,7 @@ ErrorHand:
 
         ' some made up calcs... can be anything
         Dim Folder As String = System.Environment.SystemDirectory
+        If Folder = "" Then Folder = Path.GetPathRoot(jAppPath) ' no system directory outside Windows
         ' get directory creation time, should not change
         Dim n As DateTime = System.IO.Directory.GetCreationTime(Folder)
         Dim ns As DateTime = Now

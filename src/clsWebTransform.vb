@@ -358,7 +358,7 @@ Public Class clsWebTransform
             Return jValue
         End If
     End Function
-    Public Function MakeNeg(ByRef v As Single) As Single
+    Public Shared Function MakeNeg(ByRef v As Single) As Single
         Dim vv As String
         If v > 0 Then
             ' A positive value is negated through a string, so 30 becomes -30; zero and negative

@@ -426,7 +426,7 @@ Partial Public Class frmAngles
                 Dim ind As Integer = 26
                 For i = 28 To numOf * 2
                     items(i) = items(ind)
-                    items(ind) = MakeNeg(items(ind))
+                    items(ind) = clsWebTransform.MakeNeg(items(ind))
                     ind = ind - 1
                 Next
                 ' numOf becomes 55, the number of filled slots (0 to 54), so the display loop

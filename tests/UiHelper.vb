@@ -1,0 +1,78 @@
+''' <summary>Runs the program's forms in tests: on their own STA thread, from the program's
+''' start, with the modal dialogs they open answered by the test.</summary>
+Module UiHelper
+
+    Public ReadOnly AppDir As String = AppDomain.CurrentDomain.BaseDirectory
+
+    Public Function DataFile(ByVal name As String) As String
+        Return Path.Combine(AppDir, "data", name)
+    End Function
+
+    Public Sub RunSta(ByVal body As Action)
+        Dim failure As Exception = Nothing
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              body()
+                                          Catch ex As Exception
+                                              failure = ex
+                                          End Try
+                                      End Sub)
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        t.Join()
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString, failure)
+    End Sub
+
+    Private ReadOnly Answers As New Queue(Of Func(Of Form, Boolean))
+    Private WithEvents AnswerTimer As Timer
+
+    ''' <summary>Queues the answer to the next modal dialog: the first text box gets text when
+    ''' one is given, then the button whose caption is button is clicked. inspect sees the
+    ''' dialog first.</summary>
+    Public Sub Answer(ByVal button As String, Optional ByVal text As String = Nothing, Optional ByVal inspect As Action(Of Form) = Nothing)
+        Answers.Enqueue(Function(f As Form)
+                            If inspect IsNot Nothing Then inspect(f)
+                            Dim all As List(Of Control) = AllControls(f)
+                            If text IsNot Nothing Then all.Find(Function(c) TypeOf c Is TextBox AndAlso c.Enabled AndAlso Not CType(c, TextBox).ReadOnly).Text = text
+                            Dim b As Control = all.Find(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = button)
+                            If b Is Nothing Then Throw New InvalidOperationException("No button " & button & " on " & f.Text)
+                            CType(b, Button).PerformClick()
+                            Return True
+                        End Function)
+        If AnswerTimer Is Nothing Then AnswerTimer = New Timer With {.Interval = 100}
+        AnswerTimer.Start()
+    End Sub
+
+    Private Sub AnswerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles AnswerTimer.Tick
+        Dim dialog As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f.Modal And f.Visible Then dialog = f
+        Next
+        If dialog Is Nothing Or Answers.Count = 0 Then Exit Sub
+        Dim act As Func(Of Form, Boolean) = Answers.Dequeue()
+        If Answers.Count = 0 Then AnswerTimer.Stop()
+        act(dialog)
+    End Sub
+
+    Public Function AllControls(ByVal parent As Control) As List(Of Control)
+        Dim res As New List(Of Control)
+        For Each c As Control In parent.Controls
+            res.Add(c)
+            res.AddRange(AllControls(c))
+        Next
+        Return res
+    End Function
+
+    ''' <summary>Starts the main window as the program does, from a fresh trial, closing the
+    ''' registration warning; startFile is the program's first argument.</summary>
+    Public Function StartMain(Optional ByVal startFile As String = Nothing) As frmMain
+        File.Delete(Path.Combine(AppDir, "FileBuilder.config.pdb"))
+        Dim frm As New frmMain
+        frm.StartFile = startFile
+        Answer("Close")
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+End Module
