@@ -54,6 +54,13 @@ Module UiHelper
         act(dialog)
     End Sub
 
+    ''' <summary>The texts a dialog shows; Mono's MessageBox draws its message itself.</summary>
+    Public Function DialogText(ByVal f As Form) As String
+        Dim field As Reflection.FieldInfo = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim text As String = If(field Is Nothing, "", CStr(field.GetValue(f)))
+        Return text & " " & String.Join(" ", AllControls(f).ConvertAll(Function(c) c.Text))
+    End Function
+
     Public Function AllControls(ByVal parent As Control) As List(Of Control)
         Dim res As New List(Of Control)
         For Each c As Control In parent.Controls
@@ -64,12 +71,15 @@ Module UiHelper
     End Function
 
     ''' <summary>Starts the main window as the program does, from a fresh trial, closing the
-    ''' registration warning; startFile is the program's first argument.</summary>
-    Public Function StartMain(Optional ByVal startFile As String = Nothing) As frmMain
+    ''' registration warning; startFile is the program's first argument, moreAnswers queues
+    ''' the answers to the dialogs that follow.</summary>
+    Public Function StartMain(Optional ByVal startFile As String = Nothing, Optional ByVal moreAnswers As Action = Nothing) As frmMain
         File.Delete(Path.Combine(AppDir, "FileBuilder.config.pdb"))
+        Answers.Clear()
         Dim frm As New frmMain
         frm.StartFile = startFile
         Answer("Close")
+        If moreAnswers IsNot Nothing Then moreAnswers()
         frm.Show()
         Application.DoEvents()
         Return frm
