@@ -85,14 +85,15 @@ Public Class clsWebTransform
 
         Try
             For h = 1 To vcnt - 1
-                Diagnostics.Debug.WriteLine(thorA(h) & "____" & thorA(tHorNum - h))
+                ' Column h pairs with the column at 360 minus its angle; with horizontals 0, 90,
+                ' 180, 270, 360, the 90 column pairs with 270.
+                Dim h2 As Integer = cc.C.GetHorizontalIndex(360 - thorA(h))
+                Diagnostics.Debug.WriteLine(thorA(h) & "____" & 360 - thorA(h))
                 Try
 
                     For v = 0 To tVertNum - 1
                         val1 = tData(v, h)
-                        ' Column h pairs with tHorNum - h; with horizontals 0, 90, 180, 270, the
-                        ' 90 column pairs with 270.
-                        val2 = tData(v, tHorNum - h)
+                        val2 = tData(v, h2)
                         vAve = (val1 + val2) / 2
                         tData(v, h) = vAve
                     Next

@@ -273,10 +273,9 @@ Partial Public Class frmAngles
         End If
 
         lst.Items.Clear()
-        ' CInt rounds to the nearest whole number, so the last row is First + Numberof * Increment
-        ' and need not equal LastAngle. For example, 0 to 90 by 7 gives 13 gaps, and the last row
-        ' is 91.
-        Numberof = CInt((LastAngle - FirstAngle) / Increment)
+        ' Only whole gaps that fit are taken, so the last row does not pass LastAngle. For example,
+        ' 0 to 90 by 7 gives 12 gaps, and the last row is 84.
+        Numberof = Int((LastAngle - FirstAngle) / Increment + 0.0001)
         Dim lstv As System.Windows.Forms.ListViewItem
         Dim newvalue As Single = FirstAngle
         ' When LastAngle is below FirstAngle, Numberof is negative, the loop does not run and the
@@ -289,7 +288,7 @@ Partial Public Class frmAngles
             lst.Items.Add(lstv)
             newvalue += Increment
         Next
-        AngleNum.Text = CStr(GetPositive(CSng(Math.Round(Numberof, 2))))
+        AngleNum.Text = CStr(GetPositive(CSng(Math.Round(Numberof, 2))) + 1)
 
     End Sub
 
@@ -320,6 +319,10 @@ Partial Public Class frmAngles
             Else
                 If AngleLast.Text = "90" Then
                     AngleSets(3)
+                ElseIf AngleLast.Text = "180" Then
+                    AngleSets(4)
+                ElseIf AngleLast.Text = "360" Then
+                    AngleSets(5)
                 End If
             End If
         Else
@@ -332,7 +335,7 @@ Partial Public Class frmAngles
         Dim items() As Single
         Select Case index
             Case 0 '90 degrees
-                numOf = 24
+                numOf = 23
                 ReDim items(numOf)
                 items(0) = 0
                 items(1) = 2
@@ -352,12 +355,11 @@ Partial Public Class frmAngles
                 items(15) = 55
                 items(16) = 60
                 items(17) = 65
-                items(18) = 65
-                items(19) = 70
-                items(20) = 75
-                items(21) = 80
-                items(22) = 85
-                items(23) = 90
+                items(18) = 70
+                items(19) = 75
+                items(20) = 80
+                items(21) = 85
+                items(22) = 90
             Case 1 ' 180 degrees
                 numOf = 37
                 ReDim items(numOf)

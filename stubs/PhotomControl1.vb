@@ -395,14 +395,16 @@ Namespace PhotomControl1
                 If w.MaxCdValue <= 0 Or w.VerticalCount < 2 Then Return bmp
                 Dim colors() As Color = {Color.Blue, Color.Red, Color.Green, Color.DarkOrange, Color.Purple}
                 For h As Integer = 0 To w.HorizontalCount - 1
-                    Dim pts(w.VerticalCount - 1) As PointF
+                    Dim pts(w.VerticalCount - 1), mirrored(w.VerticalCount - 1) As PointF
                     For v As Integer = 0 To w.VerticalCount - 1
                         Dim a As Double = w.Verticals(v) * Math.PI / 180
                         Dim rr As Double = r * w.Candelas(v, h) / w.MaxCdValue
                         pts(v) = New PointF(CSng(cx + rr * Math.Sin(a)), CSng(cy + rr * Math.Cos(a)))
+                        mirrored(v) = New PointF(2 * cx - pts(v).X, pts(v).Y)
                     Next
                     Using p As New Pen(colors(h Mod colors.Length))
                         g.DrawLines(p, pts)
+                        g.DrawLines(p, mirrored)
                     End Using
                 Next
             End Using

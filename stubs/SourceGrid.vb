@@ -1,6 +1,7 @@
 ' Stand-in for the SourceGrid grid control: Grid and Cell with the properties the designer sets
 ' and the members the program calls, on a DataGridView. Row 0 and column 0 are the fixed rows
-' and columns of the grid, not DataGridView headers.
+' and columns of the grid, not DataGridView headers. Cells hold text, which an edit can replace
+' with any text.
 Namespace SourceGrid
 
     <Flags()> Public Enum ContextMenuStyle
@@ -27,7 +28,7 @@ Namespace SourceGrid
                 Return m_Grid.GetCell(Row, Column).Value
             End Get
             Set(ByVal v As Object)
-                m_Grid.GetCell(Row, Column).Value = v
+                m_Grid.GetCell(Row, Column).Value = If(v Is Nothing, Nothing, CStr(v))
             End Set
         End Property
     End Class

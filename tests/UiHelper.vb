@@ -12,14 +12,17 @@ Module UiHelper
         Dim failure As Exception = Nothing
         Dim t As New Threading.Thread(Sub()
                                           Try
+                                              Answers.Clear()
+                                              AnswerTimer = New Timer With {.Interval = 100}
                                               body()
                                           Catch ex As Exception
                                               failure = ex
                                           End Try
                                       End Sub)
         t.SetApartmentState(Threading.ApartmentState.STA)
+        t.IsBackground = True
         t.Start()
-        t.Join()
+        If Not t.Join(60000) Then Throw New TimeoutException("A dialog was left open")
         If failure IsNot Nothing Then Throw New Exception(failure.ToString, failure)
     End Sub
 
@@ -39,7 +42,6 @@ Module UiHelper
                             CType(b, Button).PerformClick()
                             Return True
                         End Function)
-        If AnswerTimer Is Nothing Then AnswerTimer = New Timer With {.Interval = 100}
         AnswerTimer.Start()
     End Sub
 
@@ -75,7 +77,6 @@ Module UiHelper
     ''' the answers to the dialogs that follow.</summary>
     Public Function StartMain(Optional ByVal startFile As String = Nothing, Optional ByVal moreAnswers As Action = Nothing) As frmMain
         File.Delete(Path.Combine(AppDir, "FileBuilder.config.pdb"))
-        Answers.Clear()
         Dim frm As New frmMain
         frm.StartFile = startFile
         Answer("Close")
