@@ -13,8 +13,11 @@ Module UiHelper
         Dim t As New Threading.Thread(Sub()
                                           Try
                                               Answers.Clear()
+                                              AnswerFailure = Nothing
                                               AnswerTimer = New Timer With {.Interval = 100}
+                                              AnswerTimer.Start()
                                               body()
+                                              If AnswerFailure IsNot Nothing Then failure = AnswerFailure
                                           Catch ex As Exception
                                               failure = ex
                                           End Try
@@ -42,18 +45,33 @@ Module UiHelper
                             CType(b, Button).PerformClick()
                             Return True
                         End Function)
-        AnswerTimer.Start()
     End Sub
 
+    Private AnswerFailure As Exception
+    Private UnansweredTicks As Integer
+
+    ''' <summary>Answers the open modal dialog; a dialog left unanswered for two seconds, or an
+    ''' answer that fails, is closed and fails the test.</summary>
     Private Sub AnswerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles AnswerTimer.Tick
         Dim dialog As Form = Nothing
         For Each f As Form In Application.OpenForms
             If f.Modal And f.Visible Then dialog = f
         Next
-        If dialog Is Nothing Or Answers.Count = 0 Then Exit Sub
-        Dim act As Func(Of Form, Boolean) = Answers.Dequeue()
-        If Answers.Count = 0 Then AnswerTimer.Stop()
-        act(dialog)
+        If dialog Is Nothing Then Exit Sub
+        Try
+            If Answers.Count > 0 Then
+                UnansweredTicks = 0
+                Answers.Dequeue()(dialog)
+            Else
+                UnansweredTicks += 1
+                If UnansweredTicks < 20 Then Exit Sub
+                UnansweredTicks = 0
+                Throw New InvalidOperationException("Unexpected dialog: " & DialogText(dialog))
+            End If
+        Catch ex As Exception
+            If AnswerFailure Is Nothing Then AnswerFailure = ex
+            dialog.Close()
+        End Try
     End Sub
 
     ''' <summary>The texts a dialog shows; Mono's MessageBox draws its message itself.</summary>
