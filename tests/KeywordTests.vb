@@ -1,0 +1,80 @@
+Public Class KeywordTests
+
+    Private Shared ReadOnly Defaults As String = Path.Combine(AppDir, "DefaultKeywords.txt")
+
+    Private Shared Sub EditValue(ByVal frm As frmMain, ByVal row As Integer, ByVal text As String)
+        Dim g As DataGridView = frm.List_Keywords
+        g.CurrentCell = g.Rows(row).Cells(1)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.EndEdit()
+    End Sub
+
+    Private Shared Function SaveAndRead(ByVal frm As frmMain) As DataClass
+        Dim target As String = Path.Combine(Path.GetTempPath, "fb_keywords.ies")
+        frm.CheckBox2.Checked = False
+        frm.CheckBox3.Checked = False
+        frm.MenuItem12.PerformClick()
+        frm.Test_SaveAs.Text = target
+        frm.bSave.PerformClick()
+        Dim back As New PhotomCtl
+        Assert.True(back.ReadFile(target))
+        Return back.Data
+    End Function
+
+    <Fact>
+    Public Sub EditedValueAndAddedKeywordAreSavedInOrder()
+        RunSta(Sub()
+                   Dim frm As frmMain = StartMain(DataFile("typeb.ies"))
+                   EditValue(frm, 2, "Other Lab")
+                   Answer("OK", "lamp")
+                   frm.bKeywords.PerformClick()
+                   Answer("Cancel")
+                   frm.bKeywords.PerformClick()
+                   Assert.Equal(6, frm.List_Keywords.Rows)
+                   EditValue(frm, 5, "LED module")
+                   frm.Menu_CopyKW.PerformClick()
+                   Assert.Contains("[LAMP] LED module", Clipboard.GetText)
+                   Dim d As DataClass = SaveAndRead(frm)
+                   Assert.Equal({"[TEST]", "[TESTLAB]", "[ISSUEDATE]", "[MANUFAC]", "[LAMP]"}, d.Keywords.ConvertAll(Function(k) k.Name).ToArray)
+                   Assert.Equal("Other Lab", d.Keywords(1).Value)
+                   Assert.Equal("LED module", d.Keywords(4).Value)
+                   frm.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DefaultsSavedFromOneFileAreAppliedToANewOne()
+        RunSta(Sub()
+                   Dim frm As frmMain = StartMain(DataFile("typec_tilt.ies"))
+                   frm.Menu_SaveKW.PerformClick()
+                   frm.Close()
+                   Assert.True(File.Exists(Defaults))
+                   frm = StartMain()
+                   Assert.Equal("", frm.List_Keywords(1, 1).Value)
+                   frm.Menu_ApplyKW.PerformClick()
+                   Assert.Equal(6, frm.List_Keywords.Rows)
+                   Assert.Equal("T-1001", frm.List_Keywords(1, 1).Value)
+                   Assert.Equal("[LUMCAT]", frm.List_Keywords(5, 0).Value)
+                   Assert.Equal("DL-6", frm.cc.Data.Keywords(4).Value)
+                   frm.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ApplyWithNoDefaultsLeavesTheGridAsItWas()
+        RunSta(Sub()
+                   File.Delete(Path.Combine(AppDir, "FileBuilder.config"))
+                   File.Delete(Defaults)
+                   Dim frm As frmMain = StartMain(DataFile("typeb.ies"))
+                   Dim message As String = ""
+                   Answer("OK", inspect:=Sub(f) message = DialogText(f))
+                   frm.Menu_ApplyKW.PerformClick()
+                   Assert.Contains("No default keywords", message)
+                   Assert.Equal(5, frm.List_Keywords.Rows)
+                   Assert.Equal("B-7", frm.List_Keywords(1, 1).Value)
+                   frm.Close()
+               End Sub)
+    End Sub
+
+End Class
