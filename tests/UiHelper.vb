@@ -33,8 +33,8 @@ Module UiHelper
     Private WithEvents AnswerTimer As Timer
 
     ''' <summary>Queues the answer to the next modal dialog: the first text box gets text when
-    ''' one is given, then the button whose caption is button is clicked. inspect sees the
-    ''' dialog first.</summary>
+    ''' one is given, then the button whose caption is button is clicked, after the timer's tick,
+    ''' so that a dialog the click opens is answered too. inspect sees the dialog first.</summary>
     Public Sub Answer(ByVal button As String, Optional ByVal text As String = Nothing, Optional ByVal inspect As Action(Of Form) = Nothing)
         Answers.Enqueue(Function(f As Form)
                             If inspect IsNot Nothing Then inspect(f)
@@ -42,7 +42,7 @@ Module UiHelper
                             If text IsNot Nothing Then all.Find(Function(c) TypeOf c Is TextBox AndAlso c.Enabled AndAlso Not CType(c, TextBox).ReadOnly).Text = text
                             Dim b As Control = all.Find(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = button)
                             If b Is Nothing Then Throw New InvalidOperationException("No button " & button & " on " & f.Text)
-                            CType(b, Button).PerformClick()
+                            b.BeginInvoke(New MethodInvoker(AddressOf CType(b, Button).PerformClick))
                             Return True
                         End Function)
     End Sub
