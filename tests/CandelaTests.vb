@@ -1,39 +1,19 @@
 Public Class CandelaTests
 
-    Private Shared Sub EditCell(ByVal frm As frmMain, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
-        Dim g As DataGridView = frm.Grid2
-        g.CurrentCell = g.Rows(row).Cells(col)
-        g.BeginEdit(True)
-        g.EditingControl.Text = text
-        g.EndEdit()
-    End Sub
-
     Private Shared Sub Focus(ByVal frm As frmMain, ByVal row As Integer, ByVal col As Integer)
         Dim g As DataGridView = frm.Grid2
         g.CurrentCell = g.Rows(row).Cells(col)
     End Sub
-
-    Private Shared Function SaveAndRead(ByVal frm As frmMain) As DataClass
-        Dim target As String = Path.Combine(Path.GetTempPath, "fb_candela.ies")
-        frm.CheckBox2.Checked = False
-        frm.CheckBox3.Checked = False
-        frm.MenuItem12.PerformClick()
-        frm.Test_SaveAs.Text = target
-        frm.bSave.PerformClick()
-        Dim back As New PhotomCtl
-        Assert.True(back.ReadFile(target))
-        Return back.Data
-    End Function
 
     <Fact>
     Public Sub EditedCellReachesTheSavedFileAndANonNumberIsRefused()
         RunSta(Sub()
                    Dim frm As frmMain = StartMain(DataFile("typec_tilt.ies"))
                    frm.MenuItem11.PerformClick()
-                   EditCell(frm, 2, 2, "777")
+                   EditCell(frm.Grid2, 2, 2, "777")
                    Dim message As String = ""
                    Answer("OK", inspect:=Sub(f) message = DialogText(f))
-                   EditCell(frm, 3, 3, "abc")
+                   EditCell(frm.Grid2, 3, 3, "abc")
                    Assert.Contains("number", message)
                    Assert.Equal(550.0F, CSng(frm.Grid2(3, 3).Value))
                    Dim d As DataClass = SaveAndRead(frm)
@@ -207,7 +187,7 @@ Public Class CandelaTests
         RunSta(Sub()
                    Dim frm As frmMain = StartMain(DataFile("typec_tilt.ies"))
                    frm.MenuItem11.PerformClick()
-                   EditCell(frm, 1, 1, "5")
+                   EditCell(frm.Grid2, 1, 1, "5")
                    frm.cc.Data.Keywords(0).Value = "changed"
                    frm.Button2.PerformClick()
                    Assert.Equal(1000.0F, frm.cc.Data.C.Candelas(0, 0))

@@ -2,37 +2,17 @@ Public Class KeywordTests
 
     Private Shared ReadOnly Defaults As String = Path.Combine(AppDir, "DefaultKeywords.txt")
 
-    Private Shared Sub EditValue(ByVal frm As frmMain, ByVal row As Integer, ByVal text As String)
-        Dim g As DataGridView = frm.List_Keywords
-        g.CurrentCell = g.Rows(row).Cells(1)
-        g.BeginEdit(True)
-        g.EditingControl.Text = text
-        g.EndEdit()
-    End Sub
-
-    Private Shared Function SaveAndRead(ByVal frm As frmMain) As DataClass
-        Dim target As String = Path.Combine(Path.GetTempPath, "fb_keywords.ies")
-        frm.CheckBox2.Checked = False
-        frm.CheckBox3.Checked = False
-        frm.MenuItem12.PerformClick()
-        frm.Test_SaveAs.Text = target
-        frm.bSave.PerformClick()
-        Dim back As New PhotomCtl
-        Assert.True(back.ReadFile(target))
-        Return back.Data
-    End Function
-
     <Fact>
     Public Sub EditedValueAndAddedKeywordAreSavedInOrder()
         RunSta(Sub()
                    Dim frm As frmMain = StartMain(DataFile("typeb.ies"))
-                   EditValue(frm, 2, "Other Lab")
+                   EditCell(frm.List_Keywords, 2, 1, "Other Lab")
                    Answer("OK", "lamp")
                    frm.bKeywords.PerformClick()
                    Answer("Cancel")
                    frm.bKeywords.PerformClick()
                    Assert.Equal(6, frm.List_Keywords.Rows)
-                   EditValue(frm, 5, "LED module")
+                   EditCell(frm.List_Keywords, 5, 1, "LED module")
                    frm.Menu_CopyKW.PerformClick()
                    Assert.Contains("[LAMP] LED module", Clipboard.GetText)
                    Dim d As DataClass = SaveAndRead(frm)

@@ -1,17 +1,5 @@
 Public Class PropertiesTests
 
-    Private Shared Function SaveAndRead(ByVal frm As frmMain) As DataClass
-        Dim target As String = Path.Combine(Path.GetTempPath, "fb_props.ies")
-        frm.CheckBox2.Checked = False
-        frm.CheckBox3.Checked = False
-        frm.MenuItem12.PerformClick()
-        frm.Test_SaveAs.Text = target
-        frm.bSave.PerformClick()
-        Dim back As New PhotomCtl
-        Assert.True(back.ReadFile(target))
-        Return back.Data
-    End Function
-
     <Fact>
     Public Sub TypeCConvertedToTypeBAndBackKeepsItsPeakAtNadir()
         RunSta(Sub()
@@ -89,7 +77,7 @@ Public Class PropertiesTests
                        For i As Integer = 0 To 2
                            Assert.Equal("-0+".IndexOf(signs(shape)(i)) - 1, Math.Sign(dims(i)))
                        Next
-                       frm = StartMain(Path.Combine(Path.GetTempPath, "fb_props.ies"))
+                       frm = StartMain(Path.Combine(Path.GetTempPath, "fb_test_saved.ies"))
                        Assert.Equal(shape, frm.lBoxText.SelectedIndex)
                        frm.Close()
                    End Sub)

@@ -104,4 +104,26 @@ Module UiHelper
         Return frm
     End Function
 
+    ''' <summary>Edits grid cell (row, col) as a user types into it.</summary>
+    Public Sub EditCell(ByVal g As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
+        g.CurrentCell = g.Rows(row).Cells(col)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.EndEdit()
+    End Sub
+
+    ''' <summary>Saves through the Finish tab's Save button under a new working file and
+    ''' reads the file back.</summary>
+    Public Function SaveAndRead(ByVal frm As frmMain) As DataClass
+        Dim target As String = Path.Combine(Path.GetTempPath, "fb_test_saved.ies")
+        frm.CheckBox2.Checked = False
+        frm.CheckBox3.Checked = False
+        frm.MenuItem12.PerformClick()
+        frm.Test_SaveAs.Text = target
+        frm.bSave.PerformClick()
+        Dim back As New PhotomCtl
+        Assert.True(back.ReadFile(target))
+        Return back.Data
+    End Function
+
 End Module
