@@ -379,29 +379,29 @@ Public Class clsWebTransform
         Dim resR As Single
 
         Dim xa, ufa As Short
-        For xa = 1 To dc.B.VerticalCount - 1
+        For xa = 1 To dc.B.VerticalCount
             resa1 = xa - 1
-            resa2 = xa
+            resa2 = Math.Min(xa, dc.B.VerticalCount - 1)
             If dc.B.Verticals(resa1) = v Then
                 Exit For
-            ElseIf dc.B.Verticals(resa1) > v And dc.B.Verticals(resa2) < v Then
-                ' The bracket test is strict and expects descending verticals, so ResV lies
-                ' strictly between 0 and 1, and its starting value 1 marks an exact match on row
-                ' resa1. Example: rows 60 and 40 with v = 45 give (45-60)/(40-60) = 0.75.
+            ElseIf dc.B.Verticals(resa1) < v And dc.B.Verticals(resa2) > v Then
+                ' The bracket test is strict on rising verticals, so ResV lies strictly between
+                ' 0 and 1, and its starting value 1 marks an exact match on row resa1. Example:
+                ' rows 40 and 60 with v = 45 give (45-40)/(60-40) = 0.25.
                 ResV = (v - dc.B.Verticals(resa1)) / (dc.B.Verticals(resa2) - dc.B.Verticals(resa1))
                 Exit For
             End If
         Next
         resR = -1
 
-        For ufa = 0 To dc.B.HorizontalCount - 2
+        For ufa = 0 To dc.B.HorizontalCount - 1
             reshv = ufa
-            reshv2 = ufa + 1
-            If dc.B.Verticals(reshv) = h Then
+            reshv2 = Math.Min(ufa + 1, dc.B.HorizontalCount - 1)
+            If dc.B.Horizontals(reshv) = h Then
                 resR = 1
                 Exit For
-            ElseIf dc.B.Verticals(reshv) < h And dc.B.Verticals(reshv2) > h Then
-                resR = (h - dc.B.Verticals(reshv)) / (dc.B.Verticals(reshv2) - dc.B.Verticals(reshv))
+            ElseIf dc.B.Horizontals(reshv) < h And dc.B.Horizontals(reshv2) > h Then
+                resR = (h - dc.B.Horizontals(reshv)) / (dc.B.Horizontals(reshv2) - dc.B.Horizontals(reshv))
                 Exit For
             End If
 

@@ -156,6 +156,15 @@ Namespace SourceGrid
             Next
         End Sub
 
+        ''' <summary>A right-click only ends an open edit and leaves the selection to the context menu.</summary>
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            If e.Button = MouseButtons.Right Then
+                EndEdit()
+            Else
+                MyBase.OnMouseDown(e)
+            End If
+        End Sub
+
         Private Sub ApplyFixed()
             Dim r, c As Integer
             For r = 0 To RowCount - 1

@@ -5,6 +5,12 @@ Public Class CandelaTests
         g.CurrentCell = g.Rows(row).Cells(col)
     End Sub
 
+    ''' <summary>Presses the right mouse button on cell (row, col) as a user does to open GridMenu.</summary>
+    Private Shared Sub RightClick(ByVal g As DataGridView, ByVal row As Integer, ByVal col As Integer)
+        Dim r As Drawing.Rectangle = g.GetCellDisplayRectangle(col, row, False)
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New MouseEventArgs(MouseButtons.Right, 1, r.X + 5, r.Y + 5, 0)})
+    End Sub
+
     <Fact>
     Public Sub EditedCellReachesTheSavedFileAndANonNumberIsRefused()
         RunSta(Sub()
@@ -42,6 +48,7 @@ Public Class CandelaTests
                    frm.Menu2.PerformClick()
                    Assert.Equal({0.0F, 0, 0, 0}, {w.Candelas(2, 0), w.Candelas(2, 1), w.Candelas(2, 2), w.Candelas(2, 3)})
                    Focus(frm, 3, 1)
+                   RightClick(frm.Grid2, 3, 1)
                    frm.Menu0.PerformClick()
                    Focus(frm, 1, 2)
                    frm.Menu1.PerformClick()
@@ -49,6 +56,7 @@ Public Class CandelaTests
                    Assert.Equal({0.0F, 10, 45, 67.5, 90}, d.C.Verticals)
                    Assert.Equal({0.0F, 90, 180}, d.C.Horizontals)
                    Assert.Equal({1000.0F, 0, 580, 240, 0}, Enumerable.Range(0, 5).Select(Function(v) d.C.Candelas(v, 1)).ToArray)
+                   Assert.Equal(600.0F, d.C.Candelas(2, 0))
                    frm.Close()
                End Sub)
     End Sub
@@ -178,6 +186,18 @@ Public Class CandelaTests
                                                                                               f.Text_MultB.Text = "2"
                                                                                           End Sub)
                    Assert.Equal(1800.0F, w.Candelas(2, 2))
+
+                   Dim byH(,) As Single = {{10, 40, 90, 50, 20}, {60, 200, 400, 260, 70}, {100, 500, 1000, 600, 150}, {80, 300, 700, 320, 90}, {30, 120, 260, 140, 35}}
+                   Dim rot(4, 4) As Single
+                   For v As Integer = 0 To 4
+                       For h As Integer = 0 To 4
+                           rot(v, h) = byH(h, v)
+                       Next
+                   Next
+                   Advanced(frm, {-90, -45, 0, 45, 90}, {-90, -45, 0, 45, 90}, rot, Sub(f) f.B_Rotate90.Checked = True)
+                   Dim d As DataClass = SaveAndRead(frm)
+                   Assert.Equal({30.0F, 80, 100, 60, 10, 120, 300, 500, 200, 40, 90, 400, 1000, 700, 260, 50, 260, 600, 320, 140, 20, 70, 150, 90, 35},
+                                (From h In Enumerable.Range(0, 5) From v In Enumerable.Range(0, 5) Select d.B.Candelas(v, h)).ToArray)
                    frm.Close()
                End Sub)
     End Sub
