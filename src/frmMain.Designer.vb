@@ -594,9 +594,9 @@ Partial Public Class frmMain
         '
         Me.u3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.u3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.u3.Location = New System.Drawing.Point(264, 102)
+        Me.u3.Location = New System.Drawing.Point(280, 102)
         Me.u3.Name = "u3"
-        Me.u3.Size = New System.Drawing.Size(25, 19)
+        Me.u3.Size = New System.Drawing.Size(45, 19)
         Me.u3.TabIndex = 59
         Me.u3.Text = "feet"
         Me.u3.TextAlign = System.Drawing.ContentAlignment.BottomLeft
@@ -605,9 +605,9 @@ Partial Public Class frmMain
         '
         Me.u2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.u2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.u2.Location = New System.Drawing.Point(264, 78)
+        Me.u2.Location = New System.Drawing.Point(280, 78)
         Me.u2.Name = "u2"
-        Me.u2.Size = New System.Drawing.Size(25, 18)
+        Me.u2.Size = New System.Drawing.Size(45, 18)
         Me.u2.TabIndex = 58
         Me.u2.Text = "feet"
         Me.u2.TextAlign = System.Drawing.ContentAlignment.BottomLeft
@@ -616,9 +616,9 @@ Partial Public Class frmMain
         '
         Me.u1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.u1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.u1.Location = New System.Drawing.Point(264, 54)
+        Me.u1.Location = New System.Drawing.Point(280, 54)
         Me.u1.Name = "u1"
-        Me.u1.Size = New System.Drawing.Size(25, 19)
+        Me.u1.Size = New System.Drawing.Size(45, 19)
         Me.u1.TabIndex = 57
         Me.u1.Text = "feet"
         Me.u1.TextAlign = System.Drawing.ContentAlignment.BottomLeft

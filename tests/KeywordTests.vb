@@ -15,10 +15,15 @@ Public Class KeywordTests
                    EditCell(frm.List_Keywords, 5, 1, "LED module")
                    frm.Menu_CopyKW.PerformClick()
                    Assert.Contains("[LAMP] LED module", Clipboard.GetText)
+                   Dim g As DataGridView = frm.List_Keywords
+                   g.CurrentCell = g.Rows(4).Cells(1)
+                   g.BeginEdit(True)
+                   g.EditingControl.Text = "Zeta"
                    Dim d As DataClass = SaveAndRead(frm)
                    Assert.Equal({"[TEST]", "[TESTLAB]", "[ISSUEDATE]", "[MANUFAC]", "[LAMP]"}, d.Keywords.ConvertAll(Function(k) k.Name).ToArray)
                    Assert.Equal("Other Lab", d.Keywords(1).Value)
                    Assert.Equal("LED module", d.Keywords(4).Value)
+                   Assert.Equal("Zeta", d.Keywords(3).Value)
                    frm.Close()
                End Sub)
     End Sub

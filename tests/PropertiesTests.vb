@@ -79,6 +79,12 @@ Public Class PropertiesTests
                        Next
                        frm = StartMain(Path.Combine(Path.GetTempPath, "fb_test_saved.ies"))
                        Assert.Equal(shape, frm.lBoxText.SelectedIndex)
+                       If shape = 7 Then
+                           frm.lBox2.Text = "xyz"
+                           d = SaveAndRead(frm)
+                           Assert.Equal({-3.0F, -3, -3}, {d.Width, d.Length, d.Height})
+                           Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.lBox2))
+                       End If
                        frm.Close()
                    End Sub)
         Next

@@ -112,15 +112,13 @@ Module UiHelper
         g.EndEdit()
     End Sub
 
-    ''' <summary>Saves through the Finish tab's Save button under a new working file and
-    ''' reads the file back.</summary>
+    ''' <summary>Saves through File > Save under a new working file and reads the file back.</summary>
     Public Function SaveAndRead(ByVal frm As frmMain) As DataClass
         Dim target As String = Path.Combine(Path.GetTempPath, "fb_test_saved.ies")
         frm.CheckBox2.Checked = False
         frm.CheckBox3.Checked = False
-        frm.MenuItem12.PerformClick()
         frm.Test_SaveAs.Text = target
-        frm.bSave.PerformClick()
+        frm.mSave.PerformClick()
         Dim back As New PhotomCtl
         Assert.True(back.ReadFile(target))
         Return back.Data
