@@ -798,7 +798,7 @@ Partial Public Class frmMain
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Test_SaveAs.Location = New System.Drawing.Point(12, 398)
         Me.Test_SaveAs.Name = "Test_SaveAs"
-        Me.Test_SaveAs.Size = New System.Drawing.Size(780, 21)
+        Me.Test_SaveAs.Size = New System.Drawing.Size(768, 21)
         Me.Test_SaveAs.TabIndex = 1
         Me.Test_SaveAs.Text = "..."
         '
@@ -806,7 +806,7 @@ Partial Public Class frmMain
         '
         Me.Label3.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.Label3.ForeColor = System.Drawing.Color.Maroon
-        Me.Label3.Location = New System.Drawing.Point(6, 458)
+        Me.Label3.Location = New System.Drawing.Point(6, 421)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(218, 18)
         Me.Label3.TabIndex = 67
@@ -816,7 +816,7 @@ Partial Public Class frmMain
         '
         Me.CheckBox3.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckBox3.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox3.Location = New System.Drawing.Point(18, 494)
+        Me.CheckBox3.Location = New System.Drawing.Point(264, 439)
         Me.CheckBox3.Name = "CheckBox3"
         Me.CheckBox3.Size = New System.Drawing.Size(240, 20)
         Me.CheckBox3.TabIndex = 5
@@ -828,7 +828,7 @@ Partial Public Class frmMain
         Me.CheckBox2.Checked = True
         Me.CheckBox2.CheckState = System.Windows.Forms.CheckState.Checked
         Me.CheckBox2.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox2.Location = New System.Drawing.Point(18, 476)
+        Me.CheckBox2.Location = New System.Drawing.Point(18, 439)
         Me.CheckBox2.Name = "CheckBox2"
         Me.CheckBox2.Size = New System.Drawing.Size(240, 20)
         Me.CheckBox2.TabIndex = 4
@@ -878,7 +878,7 @@ Partial Public Class frmMain
         Me.StatLabel.Multiline = True
         Me.StatLabel.Name = "StatLabel"
         Me.StatLabel.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.StatLabel.Size = New System.Drawing.Size(780, 342)
+        Me.StatLabel.Size = New System.Drawing.Size(768, 342)
         Me.StatLabel.TabIndex = 0
         Me.StatLabel.Text = "..."
         '
