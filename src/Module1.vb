@@ -22,6 +22,7 @@ Module Module1
             FileBuilSettings = CType(deserialize.Deserialize(fs), Settings)
             fs.Close()
         Catch
+            If fs IsNot Nothing Then fs.Close()
             FileBuilSettings = New Settings
         End Try
     End Function

@@ -12,6 +12,16 @@ Public Class HelpTests
                        Assert.Contains("for " & uses & " more uses", f.Label2.Text)
                        Assert.False(f.Reg.bKillAppAfterClose)
                    Next
+                   Dim unregister As Boolean = True
+                   Answer("Exit", inspect:=Sub(f)
+                                               Dim b As Button = CType(f, frmRegister).bUnregister
+                                               unregister = b.Enabled
+                                               b.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
+                                           End Sub)
+                   Dim frm As New frmMain
+                   frm.Show()
+                   Application.DoEvents()
+                   Assert.False(unregister)
                    Dim last As New frmRegister
                    Assert.False(last.Reg.RegistrationCheck("FileBuilder", "1.0", "", AppDir))
                    Assert.Contains("exceeded", last.Label2.Text)

@@ -70,7 +70,7 @@ Public Class OpenSaveTests
     <Fact>
     Public Sub SettingsWrittenOnClosingAreReadAtTheNextStart()
         RunSta(Sub()
-                   File.Delete(Path.Combine(AppDir, "FileBuilder.config"))
+                   File.WriteAllText(Path.Combine(AppDir, "FileBuilder.config"), "not settings")
                    Dim frm As frmMain = StartMain()
                    frm.Size = New Drawing.Size(640, 520)
                    frm.CheckBox3.Checked = False
