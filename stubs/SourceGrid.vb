@@ -165,6 +165,12 @@ Namespace SourceGrid
             End If
         End Sub
 
+        ''' <summary>A shortcut of the context menu ends an open edit before the menu acts.</summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If ContextMenu IsNot Nothing AndAlso ContextMenu.MenuItems.Cast(Of MenuItem).Any(Function(m) CInt(m.Shortcut) = CInt(keyData)) Then EndEdit()
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
+
         Private Sub ApplyFixed()
             Dim r, c As Integer
             For r = 0 To RowCount - 1
