@@ -15,10 +15,7 @@ Public Class KeywordTests
                    EditCell(frm.List_Keywords, 5, 1, "LED module")
                    frm.Menu_CopyKW.PerformClick()
                    Assert.Contains("[LAMP] LED module", Clipboard.GetText)
-                   Dim g As DataGridView = frm.List_Keywords
-                   g.CurrentCell = g.Rows(4).Cells(1)
-                   g.BeginEdit(True)
-                   g.EditingControl.Text = "Zeta"
+                   EditCell(frm.List_Keywords, 4, 1, "Zeta", leave:=False)
                    Dim d As DataClass = SaveAndRead(frm)
                    Assert.Equal({"[TEST]", "[TESTLAB]", "[ISSUEDATE]", "[MANUFAC]", "[LAMP]"}, d.Keywords.ConvertAll(Function(k) k.Name).ToArray)
                    Assert.Equal("Other Lab", d.Keywords(1).Value)

@@ -104,12 +104,13 @@ Module UiHelper
         Return frm
     End Function
 
-    ''' <summary>Edits grid cell (row, col) as a user types into it.</summary>
-    Public Sub EditCell(ByVal g As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
+    ''' <summary>Edits grid cell (row, col) as a user types into it, then leaves the cell
+    ''' unless leave is False.</summary>
+    Public Sub EditCell(ByVal g As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String, Optional ByVal leave As Boolean = True)
         g.CurrentCell = g.Rows(row).Cells(col)
         g.BeginEdit(True)
         g.EditingControl.Text = text
-        g.EndEdit()
+        If leave Then g.EndEdit()
     End Sub
 
     ''' <summary>Saves through File > Save under a new working file and reads the file back.</summary>
