@@ -339,7 +339,6 @@ Partial Public Class frmMain
         '
         Me.TextLampNum.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TextLampNum.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.TextLampNum.ItemHeight = 13
         Me.TextLampNum.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12"})
         Me.TextLampNum.Location = New System.Drawing.Point(126, 15)
         Me.TextLampNum.Name = "TextLampNum"
@@ -443,7 +442,6 @@ Partial Public Class frmMain
         Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ComboBox1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ComboBox1.ItemHeight = 13
         Me.ComboBox1.Items.AddRange(New Object() {"Feet", "Meters"})
         Me.ComboBox1.Location = New System.Drawing.Point(126, 40)
         Me.ComboBox1.Name = "ComboBox1"
