@@ -372,7 +372,7 @@ Namespace PhotomControl1
         Private Shared Sub AppendValues(ByVal sb As StringBuilder, ByVal values() As Single, ByVal count As Integer)
             For i As Integer = 0 To count - 1
                 sb.Append(Num(values(i)))
-                sb.Append(If(i Mod 10 = 9 Or i = count - 1, vbCrLf, " "))
+                If i Mod 10 = 9 Or i = count - 1 Then sb.AppendLine() Else sb.Append(" "c)
             Next
         End Sub
 
