@@ -171,6 +171,13 @@ Namespace SourceGrid
             Return MyBase.ProcessCmdKey(msg, keyData)
         End Function
 
+        ''' <summary>Mono's grid loses the keyboard when Escape cancels an edit; it takes it back.</summary>
+        Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+            Dim res As Boolean = MyBase.ProcessDialogKey(keyData)
+            If keyData = Keys.Escape AndAlso Not ContainsFocus Then Focus()
+            Return res
+        End Function
+
         Private Sub ApplyFixed()
             Dim r, c As Integer
             For r = 0 To RowCount - 1

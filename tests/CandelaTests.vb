@@ -203,6 +203,21 @@ Public Class CandelaTests
     End Sub
 
     <Fact>
+    Public Sub EscapeKeepsTheOldValueAndTheKeyboardInTheGrid()
+        RunSta(Sub()
+                   Dim frm As frmMain = StartMain(DataFile("typec_tilt.ies"))
+                   frm.MenuItem11.PerformClick()
+                   frm.Grid2.Focus()
+                   EditCell(frm.Grid2, 3, 1, "9", leave:=False)
+                   Press(frm, Keys.Escape)
+                   Press(frm, Keys.Down)
+                   Assert.Equal(600.0F, CSng(frm.Grid2(3, 1).Value))
+                   Assert.Equal(4, frm.Grid2.FocusCell.Row)
+                   frm.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UndoRestoresTheCandelasThenEverything()
         RunSta(Sub()
                    Dim frm As frmMain = StartMain(DataFile("typec_tilt.ies"))

@@ -113,6 +113,16 @@ Module UiHelper
         If leave Then g.EndEdit()
     End Sub
 
+    ''' <summary>Presses key as a user does: the control that has the focus gets it, and none
+    ''' when no control has.</summary>
+    Public Sub Press(ByVal frm As Form, ByVal key As Keys)
+        Dim target As Control = AllControls(frm).Find(Function(c) c.Focused)
+        If target Is Nothing Then Exit Sub
+        Dim m As Message = Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero)
+        If Not target.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {m})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Saves through File > Save under a new working file and reads the file back.</summary>
     Public Function SaveAndRead(ByVal frm As frmMain) As DataClass
         Dim target As String = Path.Combine(Path.GetTempPath, "fb_test_saved.ies")
