@@ -321,7 +321,7 @@ Public Class clsWebTransform
         Return True
     End Function
 
-    Public Function ApplyCDMultiplier(ByVal MultValue As Single) As Boolean
+    Public Function ApplyCDMultiplier(ByVal MultValue As String) As Boolean
 
         If (Not IsNumeric(MultValue)) Then
             MessageBox.Show("A numeric multiplier must be entered before this feature can continue.", "Candela Multiplier", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -331,7 +331,7 @@ Public Class clsWebTransform
         For h = 0 To tHorNum - 1
             For v = 0 To tVertNum - 1
                 ' Example: a multiplier of 1.5 turns 200 into 300.
-                tData(v, h) = tData(v, h) * MultValue
+                tData(v, h) = tData(v, h) * CSng(MultValue)
             Next
         Next
         SaveTempArray()
@@ -375,7 +375,7 @@ Public Class clsWebTransform
 
         Dim resa1, resa2 As Short
         Dim reshv, reshv2 As Short
-        Dim ResV As Single = 1
+        Dim ResV As Single = -1
         Dim resR As Single
 
         Dim xa, ufa As Short
@@ -383,11 +383,12 @@ Public Class clsWebTransform
             resa1 = xa - 1
             resa2 = Math.Min(xa, dc.B.VerticalCount - 1)
             If dc.B.Verticals(resa1) = v Then
+                ResV = 1
                 Exit For
             ElseIf dc.B.Verticals(resa1) < v And dc.B.Verticals(resa2) > v Then
                 ' The bracket test is strict on rising verticals, so ResV lies strictly between
-                ' 0 and 1, and its starting value 1 marks an exact match on row resa1. Example:
-                ' rows 40 and 60 with v = 45 give (45-40)/(60-40) = 0.25.
+                ' 0 and 1, 1 marks an exact match on row resa1, and -1 an angle outside the rows.
+                ' Example: rows 40 and 60 with v = 45 give (45-40)/(60-40) = 0.25.
                 ResV = (v - dc.B.Verticals(resa1)) / (dc.B.Verticals(resa2) - dc.B.Verticals(resa1))
                 Exit For
             End If
@@ -408,10 +409,11 @@ Public Class clsWebTransform
         Next
         Dim resR2, resV2 As Single
 
-        If resR <> -1 Or ResV <> -1 Then
+        If resR <> -1 And ResV <> -1 Then
 
             ' An exact match on both axes reads the cell directly. One exact axis interpolates
-            ' along the other. Otherwise two vertical interpolations are blended by resR.
+            ' along the other. Otherwise two vertical interpolations are blended by resR. An angle
+            ' outside the table on either axis gives 0.
             If ResV = 1 And resR = 1 Then
                 resV2 = dc.B.Candelas(resa1, reshv)
             ElseIf ResV <> 1 And resR = 1 Then

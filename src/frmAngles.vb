@@ -109,6 +109,8 @@ Partial Public Class frmAngles
                 Catch ex As Exception
 
                 End Try
+
+                AngleNum.Text = CStr(lst.Items.Count)
             End If
         ElseIf MyAngles = Angles.Vertical Then 'vertical
             GroupBox2.Text = "Vertical Angles"
@@ -155,6 +157,8 @@ Partial Public Class frmAngles
                 Catch ex As Exception
 
                 End Try
+
+                AngleNum.Text = CStr(lst.Items.Count)
             End If
         ElseIf MyAngles = Angles.TiltAngles Then
             Combo_Orientate.Visible = True

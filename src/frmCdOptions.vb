@@ -68,7 +68,7 @@ Public Class frmCdOptions
 
         ElseIf C_MultBy.Checked And MyCoords = Coords.TypeC Then
             'mult by
-            If cd.ApplyCDMultiplier(CSng(Text_MultC.Text)) Then cc = cd.cc
+            If cd.ApplyCDMultiplier(Text_MultC.Text) Then cc = cd.cc
 
         ElseIf C_SingleHorAngle.Checked And MyCoords = Coords.TypeC Then
             If cd.C_SingleHorAngle = True Then cc = cd.cc
@@ -85,7 +85,7 @@ Public Class frmCdOptions
         ElseIf B_Rotate90.Checked And MyCoords = Coords.TypeB Then
             If cd.B_HorizontalRotateWeb90 = True Then cc = cd.cc
         ElseIf B_MultBy.Checked And MyCoords = Coords.TypeB Then
-            If cd.ApplyCDMultiplier(CSng(Text_MultB.Text)) Then cc = cd.cc
+            If cd.ApplyCDMultiplier(Text_MultB.Text) Then cc = cd.cc
         End If
         cd = Nothing
         Cursor.Current = Cursors.Default

@@ -7,6 +7,7 @@ Partial Class jTextBox
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
+            If g IsNot Nothing Then g.Dispose()
         End If
         MyBase.Dispose(disposing)
     End Sub

@@ -115,7 +115,7 @@ Public Class jTextBox
         Me._SelFirst = False
         If tmpTxt = "" Then
             If _AllowBlank Then
-                'nothing to do
+                Exit Sub
             Else
                 ShowError("Value cannot be blank.")
                 Exit Sub
@@ -152,7 +152,8 @@ Public Class jTextBox
         ValidateMe()
     End Sub
     Protected Overrides Sub OnTextChanged(ByVal e As System.EventArgs)
-        Me.Text = Trim(Me.Text)
+        ' Text typed into the box keeps its spaces; ValidateMe trims what it checks.
+        If Not _IsFocus Then Me.Text = Trim(Me.Text)
         If _IsNumeric Then
             'Check if this is a number yet
             If IsNumeric(Trim(Me.Text)) Then
@@ -166,9 +167,11 @@ Public Class jTextBox
             End If
         Else
         End If
+        MyBase.OnTextChanged(e)
     End Sub
 
     Protected Overrides Sub OnEnter(ByVal e As System.EventArgs)
+        MyBase.OnEnter(e)
         Try
             Me.SelectAll()
         Catch ex As Exception
@@ -177,6 +180,7 @@ Public Class jTextBox
     End Sub
 
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
+        MyBase.OnGotFocus(e)
         Try
             Me.SelectAll()
         Catch ex As Exception
@@ -184,6 +188,7 @@ Public Class jTextBox
         _IsFocus = True
     End Sub
     Protected Overrides Sub OnClick(ByVal e As System.EventArgs)
+        MyBase.OnClick(e)
         If Not _SelFirst Then
             Try
                 Me.SelectAll()
@@ -194,6 +199,7 @@ Public Class jTextBox
     End Sub
 
     Protected Overrides Sub OnKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs)
+        MyBase.OnKeyDown(e)
         Try
             If e.KeyCode = Keys.Return Then SendKeys.Send("{TAB}")
         Catch ex As Exception
@@ -218,6 +224,7 @@ Public Class jTextBox
         g.DrawString("3", f, Br, newLeft + 10, 10)
     End Sub
     Protected Overrides Sub OnLostFocus(ByVal e As System.EventArgs)
+        MyBase.OnLostFocus(e)
         _IsFocus = False
     End Sub
 

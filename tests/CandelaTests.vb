@@ -186,6 +186,17 @@ Public Class CandelaTests
                                                                                               f.Text_MultB.Text = "2"
                                                                                           End Sub)
                    Assert.Equal(1800.0F, w.Candelas(2, 2))
+                   Dim message As String = ""
+                   Advanced(frm, {-45, 0, 45}, {-30, 0, 30}, CType(cd.Clone, Single(,)), Sub(f)
+                                                                                              f.B_MultBy.Checked = True
+                                                                                              f.Text_MultB.Text = ""
+                                                                                              Answer("OK", inspect:=Sub(m) message = DialogText(m))
+                                                                                          End Sub)
+                   Assert.Contains("numeric multiplier", message)
+                   Assert.Equal(900.0F, w.Candelas(2, 2))
+                   Advanced(frm, {-45, 0, 30}, {-30, 0, 45}, CType(cd.Clone, Single(,)), Sub(f) f.B_Rotate90.Checked = True)
+                   Assert.Equal({0.0F, 20, 0}, {w.Candelas(0, 1), w.Candelas(1, 1), w.Candelas(1, 2)})
+                   Assert.Equal(10.0, w.Candelas(1, 0), 3)
 
                    Dim byH(,) As Single = {{10, 40, 90, 50, 20}, {60, 200, 400, 260, 70}, {100, 500, 1000, 600, 150}, {80, 300, 700, 320, 90}, {30, 120, 260, 140, 35}}
                    Dim rot(4, 4) As Single
