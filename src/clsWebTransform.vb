@@ -328,10 +328,11 @@ Public Class clsWebTransform
             Return False
         End If
 
+        Dim mult As Single = CSng(MultValue)
         For h = 0 To tHorNum - 1
             For v = 0 To tVertNum - 1
                 ' Example: a multiplier of 1.5 turns 200 into 300.
-                tData(v, h) = tData(v, h) * CSng(MultValue)
+                tData(v, h) = tData(v, h) * mult
             Next
         Next
         SaveTempArray()
