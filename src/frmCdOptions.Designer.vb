@@ -19,7 +19,7 @@ Partial Class frmCdOptions
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCdOptions))
-        Me.B_Ave_RightLLeft = New System.Windows.Forms.RadioButton()
+        Me.B_Ave_RightLeft = New System.Windows.Forms.RadioButton()
         Me.B_Ave_TopBottom = New System.Windows.Forms.RadioButton()
         Me.C_RotNadir_180 = New System.Windows.Forms.RadioButton()
         Me.bOK = New System.Windows.Forms.Button()
@@ -43,15 +43,15 @@ Partial Class frmCdOptions
         Me.TabPage2.SuspendLayout()
         Me.SuspendLayout()
         '
-        'B_Ave_RightLLeft
+        'B_Ave_RightLeft
         '
-        Me.B_Ave_RightLLeft.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.B_Ave_RightLeft.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.B_Ave_RightLLeft.Location = New System.Drawing.Point(12, 30)
-        Me.B_Ave_RightLLeft.Name = "B_Ave_RightLLeft"
-        Me.B_Ave_RightLLeft.Size = New System.Drawing.Size(388, 23)
-        Me.B_Ave_RightLLeft.TabIndex = 0
-        Me.B_Ave_RightLLeft.Text = "Average right and left sides of the photometric web"
+        Me.B_Ave_RightLeft.Location = New System.Drawing.Point(12, 30)
+        Me.B_Ave_RightLeft.Name = "B_Ave_RightLeft"
+        Me.B_Ave_RightLeft.Size = New System.Drawing.Size(388, 23)
+        Me.B_Ave_RightLeft.TabIndex = 0
+        Me.B_Ave_RightLeft.Text = "Average right and left sides of the photometric web"
         '
         'B_Ave_TopBottom
         '
@@ -187,7 +187,7 @@ Partial Class frmCdOptions
         Me.TabPage2.Controls.Add(Me.B_Rotate90)
         Me.TabPage2.Controls.Add(Me.Text_MultB)
         Me.TabPage2.Controls.Add(Me.B_MultBy)
-        Me.TabPage2.Controls.Add(Me.B_Ave_RightLLeft)
+        Me.TabPage2.Controls.Add(Me.B_Ave_RightLeft)
         Me.TabPage2.Controls.Add(Me.B_Ave_TopBottom)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
@@ -273,7 +273,7 @@ Partial Class frmCdOptions
     Friend WithEvents bOK As System.Windows.Forms.Button
     Friend WithEvents btn1 As System.Windows.Forms.Button
     Friend WithEvents C_RotNadir_180 As System.Windows.Forms.RadioButton
-    Friend WithEvents B_Ave_RightLLeft As System.Windows.Forms.RadioButton
+    Friend WithEvents B_Ave_RightLeft As System.Windows.Forms.RadioButton
     Friend WithEvents B_Ave_TopBottom As System.Windows.Forms.RadioButton
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage

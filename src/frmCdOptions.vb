@@ -78,7 +78,7 @@ Public Class frmCdOptions
         ElseIf C_Average0and180.Checked And MyCoords = Coords.TypeC Then
             If cd.C_Average0and180verticals = True Then cc = cd.cc
 
-        ElseIf B_Ave_RightLLeft.Checked And MyCoords = Coords.TypeB Then
+        ElseIf B_Ave_RightLeft.Checked And MyCoords = Coords.TypeB Then
             If cd.B_Ave_RightLeft = True Then cc = cd.cc
         ElseIf B_Ave_TopBottom.Checked And MyCoords = Coords.TypeB Then
             If cd.B_Ave_TopBottom = True Then cc = cd.cc

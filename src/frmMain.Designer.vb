@@ -61,7 +61,7 @@ Partial Public Class frmMain
         Me.CA_Note1 = New System.Windows.Forms.Label
         Me.TabPage5 = New System.Windows.Forms.TabPage
         Me.Label4 = New System.Windows.Forms.Label
-        Me.Test_SaveAs = New System.Windows.Forms.TextBox
+        Me.Text_SaveAs = New System.Windows.Forms.TextBox
         Me.Label3 = New System.Windows.Forms.Label
         Me.CheckBox3 = New System.Windows.Forms.CheckBox
         Me.CheckBox2 = New System.Windows.Forms.CheckBox
@@ -767,7 +767,7 @@ Partial Public Class frmMain
         '
         Me.TabPage5.BackColor = System.Drawing.SystemColors.Menu
         Me.TabPage5.Controls.Add(Me.Label4)
-        Me.TabPage5.Controls.Add(Me.Test_SaveAs)
+        Me.TabPage5.Controls.Add(Me.Text_SaveAs)
         Me.TabPage5.Controls.Add(Me.Label3)
         Me.TabPage5.Controls.Add(Me.CheckBox3)
         Me.TabPage5.Controls.Add(Me.CheckBox2)
@@ -790,15 +790,15 @@ Partial Public Class frmMain
         Me.Label4.TabIndex = 85
         Me.Label4.Text = "Summary"
         '
-        'Test_SaveAs
+        'Text_SaveAs
         '
-        Me.Test_SaveAs.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.Text_SaveAs.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Test_SaveAs.Location = New System.Drawing.Point(12, 398)
-        Me.Test_SaveAs.Name = "Test_SaveAs"
-        Me.Test_SaveAs.Size = New System.Drawing.Size(768, 21)
-        Me.Test_SaveAs.TabIndex = 1
-        Me.Test_SaveAs.Text = "..."
+        Me.Text_SaveAs.Location = New System.Drawing.Point(12, 398)
+        Me.Text_SaveAs.Name = "Text_SaveAs"
+        Me.Text_SaveAs.Size = New System.Drawing.Size(768, 21)
+        Me.Text_SaveAs.TabIndex = 1
+        Me.Text_SaveAs.Text = "..."
         '
         'Label3
         '

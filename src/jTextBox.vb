@@ -214,7 +214,7 @@ Public Class jTextBox
         End Select
     End Sub
 
-    Private Sub Paint123888()
+    Private Sub PaintNumericMark()
         Dim g As Graphics = Me.CreateGraphics
         Dim Br As New SolidBrush(SystemColors.ControlDark)
         Dim f As New Font("Tahoma", 8, FontStyle.Bold, GraphicsUnit.Pixel)

@@ -175,7 +175,7 @@ Public Class CandelaTests
                    Dim frm As frmMain = StartMain(DataFile("typeb.ies"))
                    frm.MenuItem11.PerformClick()
                    Dim cd(,) As Single = {{100, 5, 300}, {10, 20, 30}, {700, 800, 900}}
-                   Advanced(frm, {-45, 0, 45}, {-30, 0, 30}, CType(cd.Clone, Single(,)), Sub(f) f.B_Ave_RightLLeft.Checked = True)
+                   Advanced(frm, {-45, 0, 45}, {-30, 0, 30}, CType(cd.Clone, Single(,)), Sub(f) f.B_Ave_RightLeft.Checked = True)
                    Dim w As CandelaWeb = frm.cc.Data.B
                    Assert.Equal({200.0F, 5, 200}, {w.Candelas(0, 0), w.Candelas(0, 1), w.Candelas(0, 2)})
                    Advanced(frm, {-45, 0, 45}, {-30, 0, 30}, CType(cd.Clone, Single(,)), Sub(f) f.B_Ave_TopBottom.Checked = True)

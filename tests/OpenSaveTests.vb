@@ -6,13 +6,13 @@ Public Class OpenSaveTests
                    Dim frm As frmMain = StartMain(DataFile("typec_tilt.ies"))
                    frm.CheckBox2.Checked = False
                    frm.CheckBox3.Checked = False
-                   Assert.Equal(DataFile("typec_tilt.ies"), frm.Test_SaveAs.Text)
+                   Assert.Equal(DataFile("typec_tilt.ies"), frm.Text_SaveAs.Text)
                    Assert.Equal("T-1001", frm.List_Keywords(1, 1).Value)
                    Assert.True(frm.CheckBox1.Checked)
                    Assert.Equal("1500", frm.TextLampLU.Text)
                    Dim target As String = Path.Combine(Path.GetTempPath, "fb_saved.ies")
                    frm.MenuItem12.PerformClick()
-                   frm.Test_SaveAs.Text = target
+                   frm.Text_SaveAs.Text = target
                    frm.bSave.PerformClick()
                    frm.Close()
 
@@ -58,7 +58,7 @@ Public Class OpenSaveTests
                    Dim message As String = ""
                    Dim frm As frmMain = StartMain(bad, Sub() Answer("OK", inspect:=Sub(f) message = DialogText(f)))
                    Assert.Contains("cannot be read", message)
-                   Assert.Equal("", frm.Test_SaveAs.Text)
+                   Assert.Equal("", frm.Text_SaveAs.Text)
                    Assert.Equal(4, frm.List_Keywords.Rows - 1)
                    Assert.Equal(11, frm.Grid2.Rows)
                    Assert.Equal(90.0F, CSng(frm.Grid2(10, 0).Value))

@@ -128,7 +128,7 @@ Module UiHelper
         Dim target As String = Path.Combine(Path.GetTempPath, "fb_test_saved.ies")
         frm.CheckBox2.Checked = False
         frm.CheckBox3.Checked = False
-        frm.Test_SaveAs.Text = target
+        frm.Text_SaveAs.Text = target
         frm.mSave.PerformClick()
         Dim back As New PhotomCtl
         Assert.True(back.ReadFile(target))
