@@ -79,12 +79,11 @@ Public Class clsWebTransform
 
     Public Function C_AveLeftRightFrom360() As Boolean
         Dim val1, val2, vAve As Single
-        ' This is the index of the 180 horizontal. Columns 1 to vcnt - 1 are averaged, and 0 and
-        ' 180 are kept.
-        Dim vcnt As Single = cc.C.GetHorizontalIndex(180)
+        ' Columns 1 to hor180 - 1 are averaged, and 0 and 180 are kept.
+        Dim hor180 As Integer = cc.C.GetHorizontalIndex(180)
 
         Try
-            For h = 1 To vcnt - 1
+            For h = 1 To hor180 - 1
                 ' Column h pairs with the column at 360 minus its angle; with horizontals 0, 90,
                 ' 180, 270, 360, the 90 column pairs with 270.
                 Dim h2 As Integer = cc.C.GetHorizontalIndex(360 - thorA(h))
@@ -104,7 +103,7 @@ Public Class clsWebTransform
             Next
 
             ' tData is not resized; SaveTempArray copies only the first tHorNum columns.
-            tHorNum = vcnt + 1
+            tHorNum = hor180 + 1
             Diagnostics.Debug.WriteLine(thorA(tHorNum))
             ReDim thorA(tHorNum)
             For h = 0 To tHorNum
@@ -211,11 +210,10 @@ Public Class clsWebTransform
     End Function
 
     Public Function C_Average0and180verticals() As Boolean
-        Dim cnt As Single
+        Dim cnt As Integer
         Dim vertNum As Integer
         Dim vAve As Single
         Try
-            cnt = 180
             ' The index comes from the saved cc.C but is applied to tData, so both must share one
             ' row layout, as they do after SaveTempArray. All horizontal planes meet at the 0 and
             ' 180 poles, so each of those rows is set to its mean.
@@ -374,41 +372,41 @@ Public Class clsWebTransform
     Private Function GetCAFromB(ByRef v As Single, ByRef h As Single, ByVal dc As PhotomControl1.DataClass) As Single
         Dim arVal, ahVal, brVal, resH1, resH2 As Single
 
-        Dim resa1, resa2 As Short
-        Dim reshv, reshv2 As Short
+        Dim row1, row2 As Short
+        Dim col1, col2 As Short
         Dim ResV As Single = -1
         Dim resR As Single
 
-        Dim xa, ufa As Short
-        For xa = 1 To dc.B.VerticalCount
-            resa1 = xa - 1
-            resa2 = Math.Min(xa, dc.B.VerticalCount - 1)
-            If dc.B.Verticals(resa1) = v Then
+        Dim row, col As Short
+        For row = 1 To dc.B.VerticalCount
+            row1 = row - 1
+            row2 = Math.Min(row, dc.B.VerticalCount - 1)
+            If dc.B.Verticals(row1) = v Then
                 ResV = 1
                 Exit For
-            ElseIf dc.B.Verticals(resa1) < v And dc.B.Verticals(resa2) > v Then
+            ElseIf dc.B.Verticals(row1) < v And dc.B.Verticals(row2) > v Then
                 ' The bracket test is strict on rising verticals, so ResV lies strictly between
-                ' 0 and 1, 1 marks an exact match on row resa1, and -1 an angle outside the rows.
+                ' 0 and 1, 1 marks an exact match on row1, and -1 an angle outside the rows.
                 ' Example: rows 40 and 60 with v = 45 give (45-40)/(60-40) = 0.25.
-                ResV = (v - dc.B.Verticals(resa1)) / (dc.B.Verticals(resa2) - dc.B.Verticals(resa1))
+                ResV = (v - dc.B.Verticals(row1)) / (dc.B.Verticals(row2) - dc.B.Verticals(row1))
                 Exit For
             End If
         Next
         resR = -1
 
-        For ufa = 0 To dc.B.HorizontalCount - 1
-            reshv = ufa
-            reshv2 = Math.Min(ufa + 1, dc.B.HorizontalCount - 1)
-            If dc.B.Horizontals(reshv) = h Then
+        For col = 0 To dc.B.HorizontalCount - 1
+            col1 = col
+            col2 = Math.Min(col + 1, dc.B.HorizontalCount - 1)
+            If dc.B.Horizontals(col1) = h Then
                 resR = 1
                 Exit For
-            ElseIf dc.B.Horizontals(reshv) < h And dc.B.Horizontals(reshv2) > h Then
-                resR = (h - dc.B.Horizontals(reshv)) / (dc.B.Horizontals(reshv2) - dc.B.Horizontals(reshv))
+            ElseIf dc.B.Horizontals(col1) < h And dc.B.Horizontals(col2) > h Then
+                resR = (h - dc.B.Horizontals(col1)) / (dc.B.Horizontals(col2) - dc.B.Horizontals(col1))
                 Exit For
             End If
 
         Next
-        Dim resR2, resV2 As Single
+        Dim resV2 As Single
 
         If resR <> -1 And ResV <> -1 Then
 
@@ -416,32 +414,30 @@ Public Class clsWebTransform
             ' along the other. Otherwise two vertical interpolations are blended by resR. An angle
             ' outside the table on either axis gives 0.
             If ResV = 1 And resR = 1 Then
-                resV2 = dc.B.Candelas(resa1, reshv)
+                resV2 = dc.B.Candelas(row1, col1)
             ElseIf ResV <> 1 And resR = 1 Then
-                arVal = dc.B.Candelas(resa1, reshv)
-                brVal = dc.B.Candelas(resa2, reshv)
+                arVal = dc.B.Candelas(row1, col1)
+                brVal = dc.B.Candelas(row2, col1)
                 resV2 = GetRatio(arVal, brVal, ResV)
 
             ElseIf ResV = 1 And resR <> 1 Then
-                arVal = dc.B.Candelas(resa1, reshv)
-                ahVal = dc.B.Candelas(resa1, reshv2)
+                arVal = dc.B.Candelas(row1, col1)
+                ahVal = dc.B.Candelas(row1, col2)
                 resV2 = GetRatio(arVal, ahVal, resR)
             Else
-                arVal = dc.B.Candelas(resa1, reshv)
-                brVal = dc.B.Candelas(resa2, reshv)
+                arVal = dc.B.Candelas(row1, col1)
+                brVal = dc.B.Candelas(row2, col1)
                 resH1 = GetRatio(arVal, brVal, ResV)
 
-                arVal = dc.B.Candelas(resa1, reshv2)
-                brVal = dc.B.Candelas(resa2, reshv2)
+                arVal = dc.B.Candelas(row1, col2)
+                brVal = dc.B.Candelas(row2, col2)
                 resH2 = GetRatio(arVal, brVal, ResV)
                 resV2 = GetRatio(resH1, resH2, resR)
             End If
 
-            resR2 = resV2
-
         End If
 
-        Return resR2
+        Return resV2
     End Function
 
 
@@ -466,7 +462,6 @@ Public Class clsWebTransform
         ' TypeCV rebuilds counts, angles and candelas from the copy. The other branch writes only
         ' candelas into the existing cc.B arrays, so tData must match cc.B's size.
         If MyCoords = PhotomControl1.Enums.CoordSystemTypes.TypeCV Then
-            Dim r As Integer
 
             'build new plane arrays
             cc.C.HorizontalCount = tHorNum
@@ -483,7 +478,6 @@ Public Class clsWebTransform
             Next
 
             ReDim cc.C.Candelas(tVertNum - 1, tHorNum - 1)
-            r = 0
             For h = 0 To tHorNum - 1
                 For v = 0 To tVertNum - 1
                     cc.C.Candelas(v, h) = tData(v, h)
@@ -507,8 +501,6 @@ Public Class clsWebTransform
 
 
         Else
-
-            Dim r As Integer = 0
 
 
             For h = 0 To tHorNum - 1

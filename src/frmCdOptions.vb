@@ -52,7 +52,6 @@ Public Class frmCdOptions
         'run the selected transform
         WasCancel = False
         Cursor.Current = Cursors.WaitCursor
-        Dim err As Boolean = False
         ' cc is replaced by cd.cc only when the chosen method returns True. Otherwise cc keeps
         ' what it held, so the caller still sees the loaded data.
         Dim cd As New clsWebTransform(cc, MyCoords)
@@ -90,7 +89,7 @@ Public Class frmCdOptions
         cd = Nothing
         Cursor.Current = Cursors.Default
         Application.DoEvents()
-        If err = False Then Me.Close()
+        Me.Close()
     End Sub
 
     ''' <summary>
