@@ -329,7 +329,6 @@ Public Class clsWebTransform
         Dim mult As Single = CSng(MultValue)
         For h = 0 To tHorNum - 1
             For v = 0 To tVertNum - 1
-                ' Example: a multiplier of 1.5 turns 200 into 300.
                 tData(v, h) = tData(v, h) * mult
             Next
         Next
@@ -341,7 +340,6 @@ Public Class clsWebTransform
         Dim cnt As Integer
         Dim vertNum As Integer = -1
         For cnt = 0 To cc.C.VerticalCount - 1
-            ' An exact Single comparison returns the first match, or -1 when none matches.
             If cc.C.Verticals(cnt) = MyAngle Then
                 vertNum = cnt
                 Exit For

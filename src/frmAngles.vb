@@ -583,7 +583,6 @@ Partial Public Class frmAngles
     End Sub
 
     Sub EditAngle(ByVal it As System.Windows.Forms.ListViewItem)
-        ' FocusedItem is Nothing when no row has focus.
         If IsNothing(it) Then Exit Sub
         Dim angleType As String
         If MyAngles = Angles.Horizontal Then
