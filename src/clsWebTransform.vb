@@ -375,10 +375,8 @@ Public Class clsWebTransform
         Dim ResV As Single = -1
         Dim resR As Single
 
-        Dim row, col As Short
-        For row = 1 To dc.B.VerticalCount
-            row1 = row - 1
-            row2 = Math.Min(row, dc.B.VerticalCount - 1)
+        For row1 = 0 To dc.B.VerticalCount - 1
+            row2 = Math.Min(row1 + 1, dc.B.VerticalCount - 1)
             If dc.B.Verticals(row1) = v Then
                 ResV = 1
                 Exit For
@@ -392,9 +390,8 @@ Public Class clsWebTransform
         Next
         resR = -1
 
-        For col = 0 To dc.B.HorizontalCount - 1
-            col1 = col
-            col2 = Math.Min(col + 1, dc.B.HorizontalCount - 1)
+        For col1 = 0 To dc.B.HorizontalCount - 1
+            col2 = Math.Min(col1 + 1, dc.B.HorizontalCount - 1)
             If dc.B.Horizontals(col1) = h Then
                 resR = 1
                 Exit For
