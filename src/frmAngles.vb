@@ -89,8 +89,6 @@ Partial Public Class frmAngles
                 Catch ex As Exception
 
                 End Try
-
-                AngleNum.Text = CStr(lst.Items.Count)
             Else
                 tl += ", Type B Coordinate Sytem"
                 AngleLast.Items.Clear()
@@ -109,8 +107,6 @@ Partial Public Class frmAngles
                 Catch ex As Exception
 
                 End Try
-
-                AngleNum.Text = CStr(lst.Items.Count)
             End If
         ElseIf MyAngles = Angles.Vertical Then 'vertical
             GroupBox2.Text = "Vertical Angles"
@@ -136,8 +132,6 @@ Partial Public Class frmAngles
                 Catch ex As Exception
 
                 End Try
-
-                AngleNum.Text = CStr(lst.Items.Count)
             Else
                 tl += ", Type B Coordinate Sytem"
                 AngleLast.Items.Clear()
@@ -157,8 +151,6 @@ Partial Public Class frmAngles
                 Catch ex As Exception
 
                 End Try
-
-                AngleNum.Text = CStr(lst.Items.Count)
             End If
         ElseIf MyAngles = Angles.TiltAngles Then
             Combo_Orientate.Visible = True
@@ -192,9 +184,8 @@ Partial Public Class frmAngles
                 lst.Items.Add(lstv)
             Next
 
-            AngleNum.Text = CStr(lst.Items.Count)
-
         End If
+        AngleNum.Text = CStr(lst.Items.Count)
 
         ' The single zero angle is offered only for horizontal Type C angles.
         If MyAngles = Angles.Horizontal And MyCoords = Coords.TypeC Then RadioButton4.Visible = True Else RadioButton4.Visible = False
