@@ -52,10 +52,14 @@ Public Class clsWebTransform
                         End Try
                     Next
                 Next
+            Else
+                For v = 0 To tVertNum - 1
+                    tVertA(v) = 180 - cc.C.Verticals(tVertNum - v - 1)
+                Next
             End If
             ' This reads from cc.C, not tData, so the source is the last saved table; row v takes
-            ' row tVertNum - 1 - v. In the expanded case the missing source rows read as 0, so the
-            ' original data lands reversed from row n - 1 on.
+            ' row tVertNum - 1 - v, the row of angle 180 - tVertA(v). In the expanded case the
+            ' missing source rows read as 0, so the original data lands reversed from row n - 1 on.
             For h = 0 To tHorNum - 1
                 For v = 0 To tVertNum - 1
                     Try

@@ -145,6 +145,11 @@ Public Class CandelaTests
                    Assert.Equal(300.0F, w.Candelas(4, 0))
                    Assert.Equal(300.0F, CSng(frm.Grid2(5, 1).Value))
 
+                   Advanced(frm, {90, 135, 180}, {0}, {{100}, {50}, {10}}, Sub(f) f.C_RotNadir_180.Checked = True)
+                   w = frm.cc.Data.C
+                   Assert.Equal({0.0F, 45, 90}, w.Verticals)
+                   Assert.Equal({10.0F, 50, 100}, Enumerable.Range(0, 3).Select(Function(v) w.Candelas(v, 0)).ToArray)
+
                    Advanced(frm, {90, 135, 180}, {0}, {{100}, {50}, {10}}, Sub(f) f.C_StartWithZero.Checked = True)
                    w = frm.cc.Data.C
                    Assert.Equal({0.0F, 45, 90, 135, 180}, w.Verticals)
